@@ -1,0 +1,4 @@
+Partial Public Class FormMain
+    Inherits System.Windows.Forms.Form
+
+End Class

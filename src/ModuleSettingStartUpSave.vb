@@ -1,0 +1,66 @@
+Module ModuleSettingStartUpSave
+
+    Public Sub SettingStartUpSave(CallModule As String, SettingCommand As String)
+
+        Dim PresentMethod As String = System.Reflection.MethodBase.GetCurrentMethod().Name
+
+        Dim SettingName As String = ""
+        Dim SettingValue As String = ""
+
+        ' Input without a comma is logged and shown, then End terminates the program.
+        If InStr(SettingCommand, ",") = 0 Then
+            DialogMessage = "起動パラメータ " & SettingCommand & "が不正です。" & vbCrLf &
+                            "設定名と設定値を , (カンマ) で区切ってください。"
+
+            Call LogErrorOut(PresentMethod, vbCrLf & vbCrLf & DialogMessage)
+            MsgBox(DialogMessage, vbExclamation, DialogTitle)
+            End
+
+        End If
+
+        ' Splits at the first comma. "A,B,C" gives the name "A" and the value "B,C". ",5" gives an
+        ' empty name.
+        SettingName = CType(Left(SettingCommand, InStr(SettingCommand, ",") - 1), String)
+        SettingValue = CType(Right(SettingCommand, Len(SettingCommand) - InStr(SettingCommand, ",")), String)
+        '↑ , (カンマ) の前後に分ける
+
+        Try
+            DialogMessage = "次の 設定名・設定値 を保存します。" & vbCrLf & vbCrLf &
+                            "    設定名  " & SettingName & vbCrLf &
+                            "    設定値  " & SettingValue & vbCrLf
+            ' vbOKCancel (1) + vbAbortRetryIgnore (2) = 3, which is vbYesNoCancel.
+            ' vbDefaultButton3 makes Cancel the default.
+            DialogAnswer = MsgBox(DialogMessage, vbOKCancel + vbAbortRetryIgnore + vbQuestion + vbDefaultButton3, DialogTitle) '    < 3 >
+
+            Select Case DialogAnswer
+                Case vbYes        ' はい が押された
+                    ' IsNumeric accepts "1.5" and "1,000", which Integer.Parse rejects. That
+                    ' exception, like an unknown setting name or a wrong type, goes to the Catch
+                    ' below and ends the program.
+                    If IsNumeric(SettingValue) Then            '数値であれば
+                        My.Settings(SettingName) = Integer.Parse(SettingValue)
+                    Else                        '数値でなければ
+                        My.Settings(SettingName) = CType(SettingValue, String)
+                    End If
+                    ' Without Save, the value would last only for this run.
+                    My.Settings.Save()      'セーブ
+                Case vbNo
+                    '何もしない
+                Case Else     ' キャンセル が押された
+                    End
+            End Select
+
+        Catch Exception As Exception
+            DialogMessage = Exception.Message & vbCrLf & vbCrLf &
+                            "起動パラメータ  /Setting=" & SettingCommand & vbCrLf & vbCrLf &
+                            "       設定名  " & SettingName & vbCrLf &
+                            "       設定値  " & SettingValue
+            Call LogErrorOut(PresentMethod, vbCrLf & vbCrLf & DialogMessage)
+            MsgBox(DialogMessage, vbExclamation, DialogTitle)
+            End
+
+        End Try
+
+    End Sub
+
+End Module
