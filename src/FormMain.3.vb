@@ -94,9 +94,9 @@ Partial Public Class FormMain
         LogDebugNumberOut(ModuleName, 0, "Line = 314 ,  " & FuncCurrentLineNumberGet(314) &
                                          "      TempMaxColorEnabled = '" & My.Settings.Item("TempMaxColorEnabled") & "'", False)
         LogDebugNumberOut(ModuleName, 0, "Line = 315 ,  " & FuncCurrentLineNumberGet(315) &
-                                         "      TempMaxColorOutSide = '" & My.Settings.Item("TempMaxColorOutside") & "'", False)
+                                         "      TempMaxColorOutSide = '" & My.Settings.Item("TempMaxColorOutSide") & "'", False)
         LogDebugNumberOut(ModuleName, 0, "Line = 316 ,  " & FuncCurrentLineNumberGet(316) &
-                                         "      TempMaxColorInSide  = '" & My.Settings.Item("TempMaxColorInside") & "'", False)
+                                         "      TempMaxColorInSide  = '" & My.Settings.Item("TempMaxColorInSide") & "'", False)
         LogDebugNumberOut(ModuleName, 0, "Line = 317 ,  " & FuncCurrentLineNumberGet(317) &
                                          "                 IconTest = '" & IconTestFlag & "'", False)
 

@@ -192,7 +192,7 @@ Module ModuleLogDebugNumberOut
                ' Cleared before the header call, so the header is written only once per file.
                HeaderOutFlag(DebugNumber) = False
 
-               Call LogDebugNumberHeader(ThisModule, DebugNumber, "0.06", RawDataFlag)
+               Call ModuleLogDebugNumberHeaderFooter.LogDebugNumberHeader(ThisModule, DebugNumber, "0.06", RawDataFlag)
 
            End If
 
