@@ -511,4 +511,34 @@ Partial Public Class FormMain
             End If
         End If
     End Sub
+    Private Sub Label60R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label60R.Click
+        If DebugTempSetFlag = True Then
+            If (Control.ModifierKeys And Keys.Shift) = Keys.Shift And
+                (Control.ModifierKeys And Keys.Control) = Keys.Control And
+                (Control.ModifierKeys And Keys.Alt) = Keys.Alt Then
+                ButtonTemp60.Visible = True
+                ButtonTemp60.PerformClick()
+            End If
+        End If
+    End Sub
+    Private Sub Label50R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label50R.Click
+        If DebugTempSetFlag = True Then
+            If (Control.ModifierKeys And Keys.Shift) = Keys.Shift And
+                (Control.ModifierKeys And Keys.Control) = Keys.Control And
+                (Control.ModifierKeys And Keys.Alt) = Keys.Alt Then
+                ButtonTemp50.Visible = True
+                ButtonTemp50.PerformClick()
+            End If
+        End If
+    End Sub
+    Private Sub Label40R_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label40R.Click
+        If DebugTempSetFlag = True Then
+            If (Control.ModifierKeys And Keys.Shift) = Keys.Shift And
+                (Control.ModifierKeys And Keys.Control) = Keys.Control And
+                (Control.ModifierKeys And Keys.Alt) = Keys.Alt Then
+                ButtonTemp40.Visible = True
+                ButtonTemp40.PerformClick()
+            End If
+        End If
+    End Sub
 End Class

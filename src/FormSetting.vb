@@ -47,6 +47,7 @@ Public Class FormSetting
         CallerModule = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name       '   (ex) FormMain.ButtonFSW1_Click
 
         Me.Text = DialogTitle & Me.Text
+        UserConfigFilePath = System.Configuration.ConfigurationManager.OpenExeConfiguration(System.Configuration.ConfigurationUserLevel.PerUserRoamingAndLocal).FilePath
 
         ' Settings named by this form's Name plus _Left, _Top, _Width, _Height and _MaximizeBox
         ' must exist, or the indexer throws while loading.

@@ -126,6 +126,9 @@ Module ModuleStartParameterAcquisition
                         Case UCase("/DebugInterval"), "/DI"
                             ' デバッグ出力インターバル = TRUE
                             DebugIntervalFlag = True
+                            ' The same interval as ButtonClose's debug branch: the setting, or 70 when it is 0.
+                            DebugIntervalMsec = CInt(My.Settings("DebugIntervalMsec"))
+                            If DebugIntervalMsec = 0 Then DebugIntervalMsec = 70
 
                         Case UCase("/DebugTempSet"), "/DTS"
                             ' デバッグ出力テンプ ( TempSet )
