@@ -7,7 +7,11 @@ Friend Class ProgramRun
 
     Friend ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "AsCpuTempGraphe.Tests." & Guid.NewGuid().ToString("N"))
     Private ReadOnly ZoneTemp As String = Path.Combine(Home, "thermal", "thermal_zone0", "temp")
+    Friend ReadOnly Desktop As String = Path.Combine(Home, "Desktop")
     Private Program As Process
+
+    ''' <summary>The channel 2 debug log: one line a reading.</summary>
+    Friend Const TempDataLog As String = "*DebugOut_2 TempData.txt"
 
     Friend Sub New(MilliCelsius As Integer)
         Directory.CreateDirectory(Path.GetDirectoryName(ZoneTemp))
@@ -34,13 +38,13 @@ Friend Class ProgramRun
     End Sub
 
     ''' <summary>
-    ''' The lines of the newest file in the folder whose name fits the pattern, once it has at least
-    ''' Count lines that contain Text. Fails after Seconds.
+    ''' The lines of the newest file on the desktop folder whose name fits the pattern, once it has
+    ''' at least Count lines that contain Text. Fails after Seconds.
     ''' </summary>
-    Friend Function WaitForLines(Folder As String, FilePattern As String, Text As String, Count As Integer, Optional Seconds As Integer = 30) As String()
+    Friend Function WaitForLines(FilePattern As String, Text As String, Count As Integer, Optional Seconds As Integer = 30) As String()
         Dim Until As Date = Now.AddSeconds(Seconds)
         Do
-            Dim Files As String() = If(Directory.Exists(Path.Combine(Home, Folder)), Directory.GetFiles(Path.Combine(Home, Folder), FilePattern), New String() {})
+            Dim Files As String() = If(Directory.Exists(Desktop), Directory.GetFiles(Desktop, FilePattern), New String() {})
             If Files.Length > 0 Then
                 Array.Sort(Files)
                 Dim Lines As String() = File.ReadAllLines(Files(Files.Length - 1), System.Text.Encoding.GetEncoding("Shift_JIS"))

@@ -10,7 +10,7 @@ Public Class StartTests
     Public Sub Start_LogsItsEnvironmentOnChannel0()
         Using Run As New ProgramRun(52000)
             Run.Start("/DebugOut0")
-            Dim Lines As String() = Run.WaitForLines("Desktop", "*DebugOut_0 Environment_Setting.txt", "    End.", 1)
+            Dim Lines As String() = Run.WaitForLines("*DebugOut_0 Environment_Setting.txt", "    End.", 1)
             Assert.That(Lines, Has.Some.Contains("ProgramName = 'AsCpuTempGraphe.exe'"))
             Assert.That(Lines, Has.Some.Contains("DebugOutFlag(0) = 'True'"))
             Assert.That(Lines, Has.Some.Contains("TempMaxColorOutSide = 'Red'"))
@@ -21,13 +21,13 @@ Public Class StartTests
     Public Sub WarningTempChosenInTheWindow_IsThereAfterRestart_WithStringDefaultsKept()
         Using Run As New ProgramRun(52000)
             Run.Start("/DebugOut2")
-            Run.WaitForLines("Desktop", "*DebugOut_2 TempData.txt", " 52.0", 1)
+            Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1)
             Run.Click(1351, 44) ' RadioButtonTemp95
             Threading.Thread.Sleep(1000)
             Run.Stop()
 
             Run.Start("/DebugOut0")
-            Dim Lines As String() = Run.WaitForLines("Desktop", "*DebugOut_0 Environment_Setting.txt", "    End.", 1)
+            Dim Lines As String() = Run.WaitForLines("*DebugOut_0 Environment_Setting.txt", "    End.", 1)
             Assert.That(Lines, Has.Some.Contains("WarningTemp = '95'"))
             Assert.That(Lines, Has.Some.Contains("PopupSound  = 'Beep'"))
         End Using
@@ -52,9 +52,9 @@ Public Class StartTests
     Public Sub EachTick_ReadsTheThermalZoneAgain()
         Using Run As New ProgramRun(52000)
             Run.Start("/DebugOut2")
-            Run.WaitForLines("Desktop", "*DebugOut_2 TempData.txt", " 52.0", 1)
+            Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1)
             Run.SetTemperature(61500)
-            Run.WaitForLines("Desktop", "*DebugOut_2 TempData.txt", " 61.5", 1)
+            Run.WaitForLines(ProgramRun.TempDataLog, " 61.5", 1)
         End Using
     End Sub
 
@@ -62,7 +62,7 @@ Public Class StartTests
     Public Sub TempBarGraphe_WritesACsvLineAReading_WithTheBarAboveTheMinimum()
         Using Run As New ProgramRun(52500)
             Run.Start("/TBG")
-            Dim Lines As String() = Run.WaitForLines("Desktop", "AsCpuTempGraphe TempBarGraphe *.csv", ",52.5,", 3)
+            Dim Lines As String() = Run.WaitForLines("AsCpuTempGraphe TempBarGraphe *.csv", ",52.5,", 3)
             For Index As Integer = 0 To Lines.Length - 1
                 Assert.That(Lines(Index), Does.Match("^" & (Index + 1).ToString() & ",\d\d:\d\d:\d\d,52\.5,\*{12}$"))
             Next
@@ -72,11 +72,11 @@ Public Class StartTests
             Dim UserConfig As String = Directory.GetFiles(Path.Combine(Run.Home, ".local/share/AsCpuTempGraphe"), "user.config", SearchOption.AllDirectories)(0)
             File.WriteAllText(UserConfig, Text.RegularExpressions.Regex.Replace(File.ReadAllText(UserConfig),
                 "(""TempBarGraphe(Count|Time|Information)""[^>]*>\s*<value>)True", "$1False"))
-            For Each Csv As String In Directory.GetFiles(Path.Combine(Run.Home, "Desktop"), "*.csv")
+            For Each Csv As String In Directory.GetFiles(Run.Desktop, "*.csv")
                 File.Delete(Csv)
             Next
             Run.Start("/TBG")
-            Assert.That(Run.WaitForLines("Desktop", "AsCpuTempGraphe TempBarGraphe *.csv", ",*", 2), Has.All.EqualTo("," & New String("*"c, 12)))
+            Assert.That(Run.WaitForLines("AsCpuTempGraphe TempBarGraphe *.csv", ",*", 2), Has.All.EqualTo("," & New String("*"c, 12)))
         End Using
     End Sub
 
