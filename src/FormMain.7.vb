@@ -190,9 +190,7 @@ Partial Public Class FormMain
         ' The timer is stopped first so no tick runs during shutdown or restart.
         Timer1Sec.Enabled = False
         If ReStartFlag = True Then
-            ' Waits 200 ms before Restart starts the new instance and closes this one.
-            Thread.Sleep(200)
-            Application.Restart()
+            ' The Application.Restart that raised this closing goes on and starts the new instance.
         Else
             End
         End If

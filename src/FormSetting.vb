@@ -158,6 +158,7 @@ Public Class FormSetting
         ' The button text decides the action: "ReStart" restarts the application, and any other
         ' text closes the form and ends the process with End.
         If ButtonReStart.Text = "ReStart" Then
+            ReStartFlag = True
             Application.Restart()
         Else
             Cursor.Current = Cursors.WaitCursor
