@@ -359,6 +359,7 @@ Partial Public Class FormMain
 
         If AdminFlag Then
             ButtonSetting.BackColor = Color.Pink
+            TimerSettingCount = 15
             ' Disabling and re-enabling the timer restarts its interval from zero.
             TimerSetting.Enabled = False
             TimerSetting.Enabled = True
