@@ -108,8 +108,9 @@ Partial Public Class FormMain
                         ImageSaveFlag = True
                     ' These matches sound the alert ahead of each save boundary. The subtraction
                     ' is on the mss number, not on seconds. The 0:00 boundary is written as 960
-                    ' (9:60), so with PBBS = 5 the value 955 matches 9:55.
-                    Case 960 - PBBS, 140 - PBBS, 320 - PBBS, 500 - PBBS, 640 - PBBS, 820 - PBBS
+                    ' (9:60) and the 5:00 boundary as 460 (4:60), so with PBBS = 5 the value 955
+                    ' matches 9:55 and 455 matches 4:55.
+                    Case 960 - PBBS, 140 - PBBS, 320 - PBBS, 460 - PBBS, 640 - PBBS, 820 - PBBS
                         LogDebugNumberOut(ThisMethodName, 3, "Line = 1120 , " & FuncCurrentLineNumberGet(1120) & "  AutoSaveFlag = " & AutoSaveFlag & "  OverOnlyFlag = " & OverOnlyFlag & "  TempOverFlag = " & TempOverFlag, False)
                         Try
                             ' And binds tighter than Or. Sound is on when auto-save is on and
