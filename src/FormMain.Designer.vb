@@ -1557,6 +1557,7 @@ Partial Class FormMain
         Me.MaximumSize = New System.Drawing.Size(1450, 260)
         Me.MinimumSize = New System.Drawing.Size(1078, 260)
         Me.Name = "FormMain"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "AsCpuTempGraphe  Ver x.xx"
         CType(Me.PictureBoxSizeChangeRightTurquoise, System.ComponentModel.ISupportInitialize).EndInit()
