@@ -26,6 +26,8 @@ Partial Public Class FormMain
 
         LogDebugNumberOut(ModuleName, 0, "Line = 273 ,  " & FuncCurrentLineNumberGet(273) &
                            "    Start.", False)
+        LogOut(ModuleName, "Start.  " & CommandLineArgumentAll)
+        LogDebugOut(ModuleName, "Start.  " & CommandLineArgumentAll)
         LogDebugNumberOut(ModuleName, 0, "Line = 275 ,  " & FuncCurrentLineNumberGet(275) &
                                          "          ExecutePathName = '" & FuncFolderResolution(ModuleName, ExecutePathName, "", 105, 2) & "'", False)
         LogDebugNumberOut(ModuleName, 0, "Line = 278 ,  " & FuncCurrentLineNumberGet(278) &
