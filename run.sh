@@ -9,5 +9,8 @@ ln -sfn AsCpuTempGraphe.exe "$out/.\\AsCpuTempGraphe.exe"
 # Logs go to the desktop folder; images to %UserProfile%\DeskTop, whose letter case MONO_IOMAP does not map.
 mkdir -p "$HOME/Desktop"
 [ -e "$HOME/DeskTop" ] || ln -s Desktop "$HOME/DeskTop"
+# Mono names every other Mono process after the binary it runs: a copy of mono under the program's
+# name lets the program find a second running copy of itself.
+[ -x "$out/AsCpuTempGraphe" ] || cp "$(readlink -f "$(command -v mono)")" "$out/AsCpuTempGraphe"
 cd "$out"
-MONO_IOMAP=all UserProfile="$HOME" FONTCONFIG_FILE="$here/fonts.conf" exec mono '.\AsCpuTempGraphe.exe' "$@"
+MONO_IOMAP=all UserProfile="$HOME" FONTCONFIG_FILE="$here/fonts.conf" exec ./AsCpuTempGraphe '.\AsCpuTempGraphe.exe' "$@"
