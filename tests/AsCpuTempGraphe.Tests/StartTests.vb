@@ -10,10 +10,28 @@ Public Class StartTests
     Public Sub Start_LogsItsEnvironmentOnChannel0()
         Using Run As New ProgramRun(52000)
             Run.Start("/DebugOut0")
+            Run.WaitForLines("*DebugOut_0 Environment_Setting.txt", "    End.", 1)
+            Threading.Thread.Sleep(2000)
+            ' FormMain loads once: one start and one end on channel 0, and one main window.
             Dim Lines As String() = Run.WaitForLines("*DebugOut_0 Environment_Setting.txt", "    End.", 1)
+            Assert.That(Lines.Count(Function(Line) Line.EndsWith("    Start.")), [Is].EqualTo(1))
+            Assert.That(Lines.Count(Function(Line) Line.EndsWith("    End.")), [Is].EqualTo(1))
+            Assert.That(ProgramRun.Windows("ComputerName = "), Has.Length.EqualTo(1))
             Assert.That(Lines, Has.Some.Contains("ProgramName = 'AsCpuTempGraphe.exe'"))
             Assert.That(Lines, Has.Some.Contains("DebugOutFlag(0) = 'True'"))
             Assert.That(Lines, Has.Some.Contains("TempMaxColorOutSide = 'Red'"))
+            ' Without /LogOut and /LogDebugOut, neither of their logs.
+            Assert.That(Run.DesktopFiles("*.txt"), Has.Length.EqualTo(1))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub LogOutAndLogDebugOut_EachLogTheStartWithTheSwitches()
+        Using Run As New ProgramRun(52000)
+            Run.Start("/LogOut", "/LogDebugOut")
+            Assert.That(Run.WaitForLines("AsCpuTempGraphe * LogOut.txt", "Start.  /LogOut /LogDebugOut", 1), Has.Length.EqualTo(1))
+            Dim Lines As String() = Run.WaitForLines("● AsCpuTempGraphe * DebugOut.txt", "FormMain.FormMain_Load    Start.  /LogOut /LogDebugOut", 1)
+            Assert.That(Lines, Has.Some.Contains("AsCpuTempGraphe.exe  Ver "))
         End Using
     End Sub
 
