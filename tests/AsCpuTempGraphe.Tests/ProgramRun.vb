@@ -8,7 +8,7 @@ Friend Class ProgramRun
     Friend ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "AsCpuTempGraphe.Tests." & Guid.NewGuid().ToString("N"))
     Private ReadOnly ZoneTemp As String = Path.Combine(Home, "thermal", "thermal_zone0", "temp")
     Friend ReadOnly Desktop As String = Path.Combine(Home, "Desktop")
-    Private Program As Process
+    Private ReadOnly Programs As New List(Of Process)
     ''' <summary>More environment for the next start, such as faketime's.</summary>
     Friend ReadOnly Variables As New Dictionary(Of String, String)
 
@@ -36,7 +36,7 @@ Friend Class ProgramRun
         For Each Variable As KeyValuePair(Of String, String) In Variables
             Info.EnvironmentVariables(Variable.Key) = Variable.Value
         Next
-        Program = Process.Start(Info)
+        Programs.Add(Process.Start(Info))
     End Sub
 
     ''' <summary>Ends every copy of the program under this HOME, those that Application.Restart started included.</summary>
@@ -44,13 +44,15 @@ Friend Class ProgramRun
         For Each Copy As Integer In Copies()
             Process.Start("kill", "-9 " & Copy).WaitForExit()
         Next
-        If Program IsNot Nothing Then Program.WaitForExit()
+        Programs.ForEach(Sub(Program) Program.WaitForExit())
         WaitUntil(Function() Copies().Length = 0, 10, "end of the program")
+        ' A copy that has ended but is not reaped yet still counts as a running copy at the next start.
+        WaitUntil(Function() Not Directory.GetDirectories("/proc").Any(Function(Folder) ReadProc(Folder & "/comm").Trim() = "AsCpuTempGraphe"), 10, "reaping of the program")
     End Sub
 
     ''' <summary>Whether the copy that the last Start started ends within the time.</summary>
     Friend Function Ends(Optional Seconds As Integer = 10) As Boolean
-        Return Program.WaitForExit(Seconds * 1000)
+        Return Programs.Last().WaitForExit(Seconds * 1000)
     End Function
 
     ''' <summary>The process ids of the running copies of the program whose HOME is this one.</summary>
@@ -59,15 +61,21 @@ Friend Class ProgramRun
         For Each Folder As String In Directory.GetDirectories("/proc")
             Dim Id As Integer
             If Not Integer.TryParse(Path.GetFileName(Folder), Id) Then Continue For
-            Try
-                If File.ReadAllText(Folder & "/stat").Split(")"c).Last().Trim().StartsWith("Z") Then Continue For
-                Using Reader As New StreamReader(New FileStream(Folder & "/environ", FileMode.Open, FileAccess.Read))
-                    If Reader.ReadToEnd().Split(ControlChars.NullChar).Contains("HOME=" & Home) Then Found.Add(Id)
-                End Using
-            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
-            End Try
+            If ReadProc(Folder & "/stat").Split(")"c).Last().Trim().StartsWith("Z") Then Continue For
+            If ReadProc(Folder & "/environ").Split(ControlChars.NullChar).Contains("HOME=" & Home) Then Found.Add(Id)
         Next
         Return Found.ToArray()
+    End Function
+
+    ''' <summary>A file of /proc, which shows no length until it is read; empty when the process is gone.</summary>
+    Private Shared Function ReadProc(FilePath As String) As String
+        Try
+            Using Reader As New StreamReader(New FileStream(FilePath, FileMode.Open, FileAccess.Read))
+                Return Reader.ReadToEnd()
+            End Using
+        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+            Return ""
+        End Try
     End Function
 
     ''' <summary>The user.config that Mono keeps for the built program: its folder carries the SHA-1 of the exe's URL.</summary>
