@@ -161,6 +161,12 @@ Friend Class ProgramRun
         Return Xdotool("search --onlyvisible --name """ & TitlePattern & """").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
+    ''' <summary>Clicks at a point of the first shown window whose title fits the pattern.</summary>
+    Friend Shared Sub ClickIn(TitlePattern As String, X As Integer, Y As Integer)
+        WaitUntil(Function() Windows(TitlePattern).Length > 0, 20, "window '" & TitlePattern & "'")
+        Xdotool("mousemove --window " & Windows(TitlePattern)(0) & " " & X & " " & Y & " click 1")
+    End Sub
+
     ''' <summary>Waits for a shown window whose title fits the pattern, and presses a key in it.</summary>
     Friend Shared Sub Answer(Key As String, Optional TitlePattern As String = DialogTitle)
         WaitUntil(Function() Windows(TitlePattern).Length > 0, 20, "window '" & TitlePattern & "'")
