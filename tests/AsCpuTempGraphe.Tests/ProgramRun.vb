@@ -44,7 +44,10 @@ Friend Class ProgramRun
         For Each Copy As Integer In Copies()
             Process.Start("kill", "-9 " & Copy).WaitForExit()
         Next
-        Programs.ForEach(Sub(Program) Program.WaitForExit())
+        For Each Program As Process In Programs
+            If Not Program.WaitForExit(1000) Then Program.Kill()
+            Program.WaitForExit()
+        Next
         WaitUntil(Function() Copies().Length = 0, 10, "end of the program")
         ' A copy that has ended but is not reaped yet still counts as a running copy at the next start.
         WaitUntil(Function() Not Directory.GetDirectories("/proc").Any(Function(Folder) ReadProc(Folder & "/comm").Trim() = "AsCpuTempGraphe"), 10, "reaping of the program")
@@ -61,7 +64,8 @@ Friend Class ProgramRun
         For Each Folder As String In Directory.GetDirectories("/proc")
             Dim Id As Integer
             If Not Integer.TryParse(Path.GetFileName(Folder), Id) Then Continue For
-            If ReadProc(Folder & "/stat").Split(")"c).Last().Trim().StartsWith("Z") Then Continue For
+            ' Ended copies, and kernel threads, have an empty command line.
+            If Not ReadProc(Folder & "/cmdline").Contains("AsCpuTempGraphe.exe") Then Continue For
             If ReadProc(Folder & "/environ").Split(ControlChars.NullChar).Contains("HOME=" & Home) Then Found.Add(Id)
         Next
         Return Found.ToArray()
@@ -145,6 +149,14 @@ Friend Class ProgramRun
         Dim Keys As String = If(ShiftCtrlAlt, "keydown shift keydown ctrl keydown alt ", "")
         Dim KeysUp As String = If(ShiftCtrlAlt, " keyup alt keyup ctrl keyup shift", "")
         Xdotool("mousemove " & (300 + X) & " " & (300 + Y) & " " & Keys & "click --repeat " & Clicks & " --delay 100 1" & KeysUp)
+    End Sub
+
+    ''' <summary>Types a value into a row of FormSetting's grid, which opens at 300,300 too.</summary>
+    Friend Sub TypeIntoSettingGrid(RowY As Integer, Value As String)
+        Click(230, RowY)
+        Xdotool("key ctrl+a")
+        Xdotool("type " & Value)
+        Xdotool("key Return")
     End Sub
 
     ''' <summary>Runs xdotool and returns what it prints.</summary>

@@ -23,10 +23,7 @@ Public Class RestartAndCopyTests
             ' In FormSetting, a change saved turns End into ReStart.
             Run.Click(1090, 213)
             ProgramRun.WaitUntil(Function() ProgramRun.Windows(SettingForm).Length = 1, 10, "FormSetting")
-            Run.Click(230, 97) ' Beep2Interval's value
-            ProgramRun.Xdotool("key ctrl+a")
-            ProgramRun.Xdotool("type 300")
-            ProgramRun.Xdotool("key Return")
+            Run.TypeIntoSettingGrid(97, "300") ' Beep2Interval
             Run.Click(262, 525) ' Save
             ProgramRun.WaitUntil(Function() Run.Setting("Beep2Interval") = "300", 10, "saved Beep2Interval")
             Run.Click(394, 525) ' ReStart

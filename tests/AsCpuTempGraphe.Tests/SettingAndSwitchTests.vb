@@ -15,14 +15,6 @@ Public Class SettingAndSwitchTests
         Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", Samples(Run) + 2)
     End Sub
 
-    ''' <summary>Types a value into a row of FormSetting's grid, which opens at 300,300.</summary>
-    Private Shared Sub TypeIntoGrid(Run As ProgramRun, RowY As Integer, Value As String)
-        Run.Click(230, RowY)
-        ProgramRun.Xdotool("key ctrl+a")
-        ProgramRun.Xdotool("type " & Value)
-        ProgramRun.Xdotool("key Return")
-    End Sub
-
     <Test>
     Public Sub FormSetting_SaveKeepsAChange_AndReturnDropsAnUnsavedOne()
         Using Run As New ProgramRun(52000)
@@ -30,11 +22,11 @@ Public Class SettingAndSwitchTests
             Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1)
             Run.Click(1091, 214) ' Setting
             ProgramRun.WaitUntil(Function() ProgramRun.Windows(SettingForm).Length = 1, 10, "FormSetting")
-            TypeIntoGrid(Run, 97, "300") ' Beep2Interval
+            Run.TypeIntoSettingGrid(97, "300") ' Beep2Interval
             Run.Click(262, 525) ' Save
             ProgramRun.WaitUntil(Function() Run.Setting("Beep2Interval") = "300", 10, "saved Beep2Interval")
 
-            TypeIntoGrid(Run, 67, "25") ' Adjustment1SecTime
+            Run.TypeIntoSettingGrid(67, "25") ' Adjustment1SecTime
             Run.Click(328, 525) ' Return
             ProgramRun.WaitUntil(Function() ProgramRun.Windows(SettingForm).Length = 0, 10, "return from FormSetting")
             ' The next save, by a radio in FormMain, holds no dropped value.
