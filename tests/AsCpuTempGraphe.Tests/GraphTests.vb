@@ -5,16 +5,6 @@
 <TestFixture>
 Public Class GraphTests
 
-    Private Const CameraX As Integer = 1157, CameraY As Integer = 167
-
-    Private Shared Function Samples(Run As ProgramRun) As Integer
-        Dim Files As String() = Run.DesktopFiles(ProgramRun.TempDataLog)
-        If Files.Length = 0 Then Return 0
-        Using Reader As New StreamReader(New FileStream(Files.Last(), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
-            Return Reader.ReadToEnd().Split({vbLf}, StringSplitOptions.None).Count(Function(Line) Line.Contains(" 52.0") OrElse Line.Contains(" 85.0"))
-        End Using
-    End Function
-
     ''' <summary>Whether some pixel of the rectangle is near the colour.</summary>
     Private Shared Function Shows(Image As String, Area As Rectangle, Colour As Color) As Boolean
         Using Saved As New Bitmap(Image)
@@ -30,8 +20,8 @@ Public Class GraphTests
 
     Private Shared Function CameraImage(Run As ProgramRun) As String
         Dim Before As Integer = Run.DesktopFiles("*.png").Length
-        Run.Click(CameraX, CameraY)
-        ProgramRun.WaitUntil(Function() Run.DesktopFiles("*.png").Length > Before, 20, "saved image")
+        Run.ClickCamera()
+        Run.WaitForImages(Before + 1)
         Threading.Thread.Sleep(500)
         Return Run.DesktopFiles("*.png").Last()
     End Function
@@ -53,8 +43,8 @@ Public Class GraphTests
         Using Run As New ProgramRun(52000)
             Run.Preset("AutoSave", "True")
             Run.Start("/DI", "/DebugOut2")
-            ProgramRun.WaitUntil(Function() Run.DesktopFiles("*.png").Length > 0 OrElse Samples(Run) > 140, 40, "sample 101")
-            Dim AtImage As Integer = Samples(Run)
+            ProgramRun.WaitUntil(Function() Run.DesktopFiles("*.png").Length > 0 OrElse Run.Samples(" 52.0") > 140, 40, "sample 101")
+            Dim AtImage As Integer = Run.Samples(" 52.0")
             Assert.That(Run.DesktopFiles("*.png"), Has.Length.GreaterThan(0), "No image by sample " & AtImage)
             Assert.That(AtImage, [Is].InRange(100, 130))
         End Using
@@ -66,7 +56,7 @@ Public Class GraphTests
             Using Run As New ProgramRun(Reading)
                 Run.Preset("AutoSave", "True", "OverOnly", "True")
                 Run.Start("/DI", "/DebugOut2")
-                ProgramRun.WaitUntil(Function() Samples(Run) >= 120, 40, "120 samples")
+                ProgramRun.WaitUntil(Function() Run.Samples(" " & Reading \ 1000 & ".0") >= 120, 40, "120 samples")
                 Assert.That(Run.DesktopFiles("*.png").Length > 0, [Is].EqualTo(Reading >= 80000), "Images at " & Reading)
             End Using
         Next

@@ -49,8 +49,6 @@ Friend Class ProgramRun
             Program.WaitForExit()
         Next
         WaitUntil(Function() Copies().Length = 0, 10, "end of the program")
-        ' A copy that has ended but is not reaped yet still counts as a running copy at the next start.
-        WaitUntil(Function() Not Directory.GetDirectories("/proc").Any(Function(Folder) ReadProc(Folder & "/comm").Trim() = "AsCpuTempGraphe"), 10, "reaping of the program")
     End Sub
 
     ''' <summary>Whether the copy that the last Start started ends within the time.</summary>
@@ -126,11 +124,27 @@ Friend Class ProgramRun
     Friend Function WaitForLines(FilePattern As String, Text As String, Count As Integer, Optional Seconds As Integer = 30) As String()
         Dim Lines As String() = {}
         WaitUntil(Function()
-                      Dim Files As String() = DesktopFiles(FilePattern)
-                      If Files.Length > 0 Then Lines = File.ReadAllLines(Files.Last(), System.Text.Encoding.GetEncoding("Shift_JIS"))
+                      Lines = NewestLines(FilePattern)
                       Return Lines.Count(Function(Line) Line.Contains(Text)) >= Count
                   End Function, Seconds, Count & " lines with '" & Text & "' in " & FilePattern)
         Return Lines
+    End Function
+
+    ''' <summary>The lines of the newest file on the desktop folder whose name fits the pattern; none while there is no such file.</summary>
+    Private Function NewestLines(FilePattern As String) As String()
+        Dim Files As String() = DesktopFiles(FilePattern)
+        Return If(Files.Length = 0, New String() {}, File.ReadAllLines(Files.Last(), System.Text.Encoding.GetEncoding("Shift_JIS")))
+    End Function
+
+    ''' <summary>How many readings of this value the channel 2 log holds so far, such as " 52.0".</summary>
+    Friend Function Samples(Reading As String) As Integer
+        Return NewestLines(TempDataLog).Count(Function(Line) Line.Contains(Reading))
+    End Function
+
+    ''' <summary>The saved images, oldest first, once there are at least Count.</summary>
+    Friend Function WaitForImages(Count As Integer) As String()
+        WaitUntil(Function() DesktopFiles("*.png").Length >= Count, 20, Count & " saved images")
+        Return DesktopFiles("*.png")
     End Function
 
     Friend Shared Sub WaitUntil(Condition As Func(Of Boolean), Seconds As Integer, What As String)
@@ -149,6 +163,11 @@ Friend Class ProgramRun
         Dim Keys As String = If(ShiftCtrlAlt, "keydown shift keydown ctrl keydown alt ", "")
         Dim KeysUp As String = If(ShiftCtrlAlt, " keyup alt keyup ctrl keyup shift", "")
         Xdotool("mousemove " & (300 + X) & " " & (300 + Y) & " " & Keys & "click --repeat " & Clicks & " --delay 100 1" & KeysUp)
+    End Sub
+
+    ''' <summary>Clicks the camera, which saves the window as a PNG.</summary>
+    Friend Sub ClickCamera()
+        Click(1157, 167)
     End Sub
 
     ''' <summary>Types a value into a row of FormSetting's grid, which opens at 300,300 too.</summary>

@@ -44,8 +44,7 @@ Public Class RestartAndCopyTests
                 ' The second copy's own main form takes the focus as it opens: a click on the wait form activates it.
                 ProgramRun.Xdotool("windowactivate " & ProgramRun.Windows(ProgramRun.DialogTitle)(0))
                 Assert.That(Run.Ends(15), [Is].True, "The second copy did not end.")
-                Dim Samples As Integer = Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1).Count(Function(Line) Line.Contains(" 52.0"))
-                Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", Samples + 2)
+                Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", Run.Samples(" 52.0") + 2)
                 Assert.That(Run.Copies().Length, [Is].EqualTo(1))
             Finally
                 WindowManager.Kill()

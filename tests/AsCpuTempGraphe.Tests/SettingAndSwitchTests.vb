@@ -7,12 +7,8 @@ Public Class SettingAndSwitchTests
 
     Private Const SettingForm As String = "\[ Setting"
 
-    Private Shared Function Samples(Run As ProgramRun) As Integer
-        Return Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1).Count(Function(Line) Line.Contains(" 52.0"))
-    End Function
-
     Private Shared Sub AssertSamplingGoesOn(Run As ProgramRun)
-        Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", Samples(Run) + 2)
+        Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", Run.Samples(" 52.0") + 2)
     End Sub
 
     <Test>
@@ -63,9 +59,8 @@ Public Class SettingAndSwitchTests
             ProgramRun.Answer("Return") ' The unknown switch's warning
             Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1)
             Assert.That(ProgramRun.Xdotool("getwindowgeometry " & ProgramRun.Windows("ComputerName = ")(0)), Does.Contain("Position: 300,300"))
-            Run.Click(1157, 167) ' The camera
-            ProgramRun.WaitUntil(Function() Run.DesktopFiles("*.png").Length = 1, 20, "saved image")
-            Assert.That(Run.DesktopFiles("*.png")(0), Does.EndWith(" Count=1 Sleep=7.png"))
+            Run.ClickCamera()
+            Assert.That(Run.WaitForImages(1)(0), Does.EndWith(" Count=1 Sleep=7.png"))
             AssertSamplingGoesOn(Run)
         End Using
     End Sub
