@@ -512,6 +512,7 @@ Partial Public Class FormMain
             DialogAnswer = MsgBox(DialogMessage, vbYesNo + vbCritical + vbQuestion, DialogTitle)
             ' Yes restarts the application after a short pause. No ends the process.
             If DialogAnswer = vbYes Then
+                ReStartFlag = True
                 Threading.Thread.Sleep(200)
                 Application.Restart()
             Else
