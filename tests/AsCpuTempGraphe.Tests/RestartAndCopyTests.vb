@@ -1,5 +1,5 @@
 ''' <summary>
-''' The ReStart buttons, the second copy's wait form and the admin countdown on the turquoise corner.
+''' The ReStart buttons, Yes in the image-save error, the second copy's wait form and the admin countdown on the turquoise corner.
 ''' </summary>
 <TestFixture>
 Public Class RestartAndCopyTests
@@ -7,16 +7,32 @@ Public Class RestartAndCopyTests
     Private Const StartLog As String = "*DebugOut_0 Environment_Setting.txt"
     Private Const SettingForm As String = "\[ Setting"
 
+    ''' <summary>
+    ''' Waits until channel 0 holds Count starts, each to its "End.", and returns the last copy's own lines.
+    ''' A copy that starts within the same clock second as the last one appends to that one's file,
+    ''' so starts are counted by their lines over all the files.
+    ''' </summary>
+    Private Shared Function WaitForStart(Run As ProgramRun, Count As Integer) As String()
+        Dim Own As String() = {}
+        ProgramRun.WaitUntil(Function()
+                                 Dim Lines As String() = Run.DesktopFiles(StartLog).SelectMany(Function(Log) File.ReadAllLines(Log, System.Text.Encoding.GetEncoding("Shift_JIS"))).ToArray()
+                                 Dim Ends As Integer() = Enumerable.Range(0, Lines.Length).Where(Function(Index) Lines(Index).Contains("    End.")).ToArray()
+                                 If Lines.Count(Function(Line) Line.Contains("    Start.")) <> Count OrElse Ends.Length <> Count Then Return False
+                                 Own = Lines.Skip(If(Count = 1, 0, Ends(Count - 2) + 1)).ToArray()
+                                 Return True
+                             End Function, 20, Count & " starts on channel 0, each to its End.")
+        Return Own
+    End Function
+
     <Test>
     Public Sub ReStart_OfCloseAndOfFormSetting_StartsTheProgramAgainWithItsSwitches()
         Using Run As New ProgramRun(52000)
             Run.Start("/DebugOut0")
-            Run.WaitForLines(StartLog, "    End.", 1)
+            WaitForStart(Run, 1)
             Run.Click(1351, 44) ' RadioButtonTemp95 turns Close into ReStart.
             Run.Click(1151, 213)
             Assert.That(Run.Ends(), [Is].True, "The first process did not end.")
-            ProgramRun.WaitUntil(Function() Run.DesktopFiles(StartLog).Length = 2, 20, "second start on channel 0")
-            Dim Lines As String() = Run.WaitForLines(StartLog, "    End.", 1)
+            Dim Lines As String() = WaitForStart(Run, 2)
             Assert.That(Lines, Has.Some.Contains("CommandLineArgument = '/DebugOut0'"))
             Assert.That(Lines, Has.Some.Contains("WarningTemp = '95'"))
 
@@ -27,9 +43,21 @@ Public Class RestartAndCopyTests
             Run.Click(262, 525) ' Save
             ProgramRun.WaitUntil(Function() Run.Setting("Beep2Interval") = "300", 10, "saved Beep2Interval")
             Run.Click(394, 525) ' ReStart
-            ProgramRun.WaitUntil(Function() Run.DesktopFiles(StartLog).Length = 3, 20, "third start on channel 0")
-            Run.WaitForLines(StartLog, "    End.", 1)
-            Assert.That(Run.Copies().Length, [Is].EqualTo(1))
+            WaitForStart(Run, 3)
+            ProgramRun.WaitUntil(Function() Run.Copies().Length = 1, 10, "one copy left")
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub ImageSaveError_Yes_StartsTheProgramAgain()
+        Using Run As New ProgramRun(52000)
+            Run.Preset("ImageSaveFolder", Path.Combine(Run.Home, "Missing"))
+            Run.Start("/DebugOut0")
+            WaitForStart(Run, 1)
+            Run.ClickCamera()
+            ProgramRun.Answer("Return") ' Yes to "アプリの再起動を試してみますか？"
+            Assert.That(Run.Ends(), [Is].True, "The first process did not end.")
+            WaitForStart(Run, 2)
         End Using
     End Sub
 
