@@ -177,7 +177,8 @@ Public Class FormSetting
 
         ' Only the bounds of the normal window are saved, because maximized or minimized bounds
         ' are not the size to restore. Each finished move or resize writes the user config at
-        ' once.
+        ' once, unless the grid holds unsaved edits: Save would write them too, and Return could
+        ' no longer drop them. The bounds then go with the next Save.
         If Me.WindowState = FormWindowState.Maximized Then                  '   最大状態でウィンドウサイズを変更する場合の相応しくないもの
 
         ElseIf Me.WindowState = FormWindowState.Minimized Then              '   最小状態でウィンドウサイズを変更する場合の相応しくないもの
@@ -187,7 +188,7 @@ Public Class FormSetting
             My.Settings(Me.Name & "_Top") = Me.Top
             My.Settings(Me.Name & "_Width") = Me.Width
             My.Settings(Me.Name & "_Height") = Me.Height
-            My.Settings.Save()                                              '   ユーザーの設定ファイルを書き込む
+            If ButtonSave.Enabled = False Then My.Settings.Save() '   ユーザーの設定ファイルを書き込む
         End If
 
     End Sub
@@ -232,11 +233,12 @@ Public Class FormSetting
 
         Timer1Sec.Enabled = False                                           '   タイマー を 無効 にします。
 
-        Dim DataStreamReader As New StreamReader(SettingPathFileName, System.Text.Encoding.GetEncoding("UTF-8"))
-        Dim DataStreamWriter As New StreamWriter(ExportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        Dim InportDataStreamWriter As New StreamWriter(InportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
-
         Try                                                                     '   試してコード
+            ' Opened inside the Try, so a file that cannot be opened, such as an export file
+            ' held open by another program, is reported like any other export error.
+            Dim DataStreamReader As New StreamReader(SettingPathFileName, System.Text.Encoding.GetEncoding("UTF-8"))
+            Dim DataStreamWriter As New StreamWriter(ExportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            Dim InportDataStreamWriter As New StreamWriter(InportPathFileName, False, System.Text.Encoding.GetEncoding("Shift_JIS"))
 
             ' Reads the config file line by line. A line starting with FindWord gives a setting
             ' name, and that name's value is written when the next line is read, because the write
@@ -302,7 +304,7 @@ Public Class FormSetting
         DialogMessage = "エクスポート が完了しました。" & vbCrLf & vbCrLf _
                       & "    レコード数     " & Format(ExportRecordCount, "##,##0") & vbCrLf _
                       & "       設定数     " & Format(ExportSettingCount, "##,##0") & vbCrLf & vbCrLf
-        ButtonEdit.Enabled = False
+        ButtonEdit.Enabled = True
 
         DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Information Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.YesNo, DialogTitle)
         If DialogAnswer = vbYes Then
@@ -394,6 +396,11 @@ Public Class FormSetting
                 ' a value can. For example, "A,1,2" gives the name "A" and the value "1,2".
                 SettingName = (Strings.Left(SettingReadData, InStr(SettingReadData, ",") - 1))          '   コンマで分離 (名前)
                 SettingOutValueByString = (Strings.Right(SettingReadData, Len(SettingReadData) - InStr(SettingReadData, ",")))           '   コンマで分離 (値)
+                ' Export puts an apostrophe in front of a value that holds a double quote, and it
+                ' is taken off again here.
+                If Strings.Left(SettingOutValueByString, 1) = "'" And InStr(SettingOutValueByString, """") <> 0 Then
+                    SettingOutValueByString = Mid(SettingOutValueByString, 2)
+                End If
             End If
             LabelInportData.Text = "InportData " & InportCount.ToString & " " & "'" & SettingReadData & "'"
 
@@ -448,7 +455,6 @@ Public Class FormSetting
                                         & ex.Message
                         SettingErrorLog(CallerModule, DialogMessage)
 
-                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel, DialogTitle)
                         If ErrorLogOutFlag = False Then
                             DialogMessage = DialogMessage & vbCrLf & vbCrLf _
                                   & "デスクトップにエラー内容を出力して処理を継続します。"
@@ -477,7 +483,6 @@ Public Class FormSetting
                                         & ex.Message
                         SettingErrorLog(CallerModule, DialogMessage)
 
-                        DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel, DialogTitle)
                         If ErrorLogOutFlag = False Then
                             DialogMessage = DialogMessage & vbCrLf & vbCrLf _
                                   & "デスクトップにエラー内容を出力して処理を継続します。"
@@ -547,7 +552,6 @@ Public Class FormSetting
 
                                 SettingErrorLog(CallerModule, DialogMessage)
 
-                                DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel, DialogTitle)
                                 If ErrorLogOutFlag = False Then
                                     DialogMessage = DialogMessage & vbCrLf & vbCrLf _
                                       & "デスクトップにエラー内容を出力して処理を継続します。"
@@ -570,12 +574,13 @@ Public Class FormSetting
                             End Try
                             ' This path is taken when the text does not parse as an Integer, or
                             ' when the setting will not take an Integer. In both cases the raw
-                            ' text is retried as a String, and the error is logged only if that
-                            ' also fails. For example, the line "A,1,2" arrives here with the
-                            ' value "1,2", which Integer.Parse rejects.
+                            ' text is retried, converted to the setting's own type (a String, a
+                            ' Long or a Double), and the error is logged only if that also fails.
+                            ' For example, the line "A,1,2" arrives here with the value "1,2",
+                            ' which Integer.Parse rejects.
                             If ErrorFlag = True Then
                                 Try                                         '   試してコード
-                                    My.Settings(SettingName) = SettingOutValueByString.ToString
+                                    My.Settings(SettingName) = Convert.ChangeType(SettingOutValueByString, My.Settings(SettingName).GetType())
                                 Catch ex As Exception                       '   試してコードの中でシステムエラーが発生した場合、
                                     DialogMessage = "  Record count = " & InportCount.ToString & vbCrLf _
                                         & "     Read data = " & "'" & SettingReadData & "'" & vbCrLf _
@@ -613,7 +618,7 @@ Public Class FormSetting
                             ' culture's number format.
                             If ErrorFlag = True Then
                                 Try                                         '   試してコード
-                                    My.Settings(SettingName) = SettingOutValueByString.ToString
+                                    My.Settings(SettingName) = Convert.ChangeType(SettingOutValueByString, My.Settings(SettingName).GetType())
                                 Catch ex As Exception                       '   試してコードの中でシステムエラーが発生した場合、
                                     DialogMessage = "  Record count = " & InportCount.ToString & vbCrLf _
                                         & "     Read data = " & "'" & SettingReadData & "'" & vbCrLf _
@@ -652,7 +657,6 @@ Public Class FormSetting
                                         & "エラーが発生しました。" & vbCrLf & vbCrLf _
                                         & "    原因は不明です。" & vbCrLf & vbCrLf _
                                         & ex.Message
-                                DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkCancel, DialogTitle)
 
                                 SettingErrorLog(CallerModule, DialogMessage)
 
@@ -735,7 +739,7 @@ Public Class FormSetting
 
         Loop
 
-        If ErrorFlag = True Then
+        If SettingErrorFlag = True Then
             SettingErrorLog(CallerModule, "****** End Of ErrorLogt ********************************")
 
         End If
@@ -773,7 +777,7 @@ Public Class FormSetting
         Dim CallerModule As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name
 
         ButtonExport.Enabled = File.Exists(SettingPathFileName)
-        ButtonEdit.Enabled = File.Exists(InportPathFileName)
+        ButtonEdit.Enabled = File.Exists(ExportPathFileName)
         ButtonInport.Enabled = File.Exists(InportPathFileName)
     End Sub
     Private Sub ButtonConfigFilePath_Click(sender As Object, e As EventArgs) Handles ButtonUserConfigFilePath.Click      '   UserConfigFilePathのエイリアス解決してディレクトリーを開く

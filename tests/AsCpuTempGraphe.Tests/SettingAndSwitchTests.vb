@@ -21,8 +21,14 @@ Public Class SettingAndSwitchTests
             Run.TypeIntoSettingGrid(97, "300") ' Beep2Interval
             Run.Click(262, 525) ' Save
             ProgramRun.WaitUntil(Function() Run.Setting("Beep2Interval") = "300", 10, "saved Beep2Interval")
+            ' A move with nothing unsaved saves the place; one with an unsaved edit saves nothing.
+            Dim SettingWindow As String = ProgramRun.Windows(SettingForm)(0)
+            ProgramRun.Xdotool("windowmove " & SettingWindow & " 290 300")
+            ProgramRun.WaitUntil(Function() Run.Setting("FormSetting_Left") = "290", 10, "saved FormSetting_Left")
 
             Run.TypeIntoSettingGrid(67, "25") ' Adjustment1SecTime
+            ProgramRun.Xdotool("windowmove " & SettingWindow & " 300 300")
+            Threading.Thread.Sleep(1000)
             Run.Click(328, 525) ' Return
             ProgramRun.WaitUntil(Function() ProgramRun.Windows(SettingForm).Length = 0, 10, "return from FormSetting")
             ' The next save, by a radio in FormMain, holds no dropped value.
