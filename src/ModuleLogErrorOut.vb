@@ -48,10 +48,11 @@ Module ModuleLogErrorOut
 
             sw.Close()
         Catch Exception As Exception
-            ' LineNumber is fixed text, not computed.
+            ' LineNumber is fixed text, not computed. The log cannot be written, so the error is
+            ' shown instead of logged.
             DialogMessage = " ■ ModuleName = " & PresentMethod & " LineNumber = 59" & vbCrLf &
                             Exception.Message
-            Call LogErrorOut(PresentMethod, DialogMessage)
+            MsgBox(DialogMessage, vbExclamation, DialogTitle)
             End
 
         End Try

@@ -92,6 +92,13 @@ Public Class SettingAndSwitchTests
             ProgramRun.Answer("Return")
             Assert.That(Run.Ends(), [Is].True, "/Setting= without a comma did not end the program.")
             Assert.That(Run.WaitForLines("* LogErrorOut *.txt", "/Setting=", 0), Has.Some.Contains("Beep2Interval"))
+
+            ' An error log that cannot be written is shown instead.
+            Directory.Delete(Run.Desktop, True)
+            Process.Start("ln", "-s /proc/self " & Run.Desktop).WaitForExit()
+            Run.Start("/Setting=Beep2Interval")
+            ProgramRun.Answer("Return")
+            Assert.That(Run.Ends(), [Is].True, "An error log that cannot be written did not end the program.")
         End Using
     End Sub
 
