@@ -34,11 +34,12 @@ Module ModuleSettingStartUpSave
 
             Select Case DialogAnswer
                 Case vbYes        ' はい が押された
-                    ' IsNumeric accepts "1.5" and "1,000", which Integer.Parse rejects. That
-                    ' exception, like an unknown setting name or a wrong type, goes to the Catch
-                    ' below and ends the program.
+                    ' A number is converted to the setting's own type, so "95" stays text for a
+                    ' String setting. IsNumeric accepts "1.5" and "1,000", which an Integer
+                    ' setting rejects. That exception, like an unknown setting name or a wrong
+                    ' type, goes to the Catch below and ends the program.
                     If IsNumeric(SettingValue) Then            '数値であれば
-                        My.Settings(SettingName) = Integer.Parse(SettingValue)
+                        My.Settings(SettingName) = Convert.ChangeType(SettingValue, My.Settings(SettingName).GetType())
                     Else                        '数値でなければ
                         My.Settings(SettingName) = CType(SettingValue, String)
                     End If

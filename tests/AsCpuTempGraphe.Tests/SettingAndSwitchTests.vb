@@ -74,11 +74,14 @@ Public Class SettingAndSwitchTests
     <Test>
     Public Sub SettingSwitch_SavesAnIntegerAndAString_WhenAnsweredYes()
         Using Run As New ProgramRun(52000)
-            Run.Start("/Setting=Beep2Interval,300", "/Setting=PopupSound,Signal2")
+            Run.Start("/Setting=Beep2Interval,300", "/Setting=PopupSound,Signal2", "/Setting=WarningTemp,90")
             ProgramRun.Answer("y")
             ProgramRun.WaitUntil(Function() Run.Setting("Beep2Interval") = "300", 10, "saved Beep2Interval")
             ProgramRun.Answer("y")
             ProgramRun.WaitUntil(Function() Run.Setting("PopupSound") = "Signal2", 10, "saved PopupSound")
+            ' A number for a String setting stays text.
+            ProgramRun.Answer("y")
+            ProgramRun.WaitUntil(Function() Run.Setting("WarningTemp") = "90", 10, "saved WarningTemp")
         End Using
     End Sub
 
