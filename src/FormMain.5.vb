@@ -256,10 +256,10 @@ Partial Public Class FormMain
                         End If
                     End If
 
-                    ' The banner is hidden at every sample and is shown again only when
-                    ' WarningCount has reached zero. The 600 set below counts down once per tick
-                    ' at the top of this method.
-                    LabelHighTemperature.Visible = False
+                    ' The banner stays for the 600 ticks set below, which count down once per tick
+                    ' at the top of this method. Once they have run out, it is hidden at a sample,
+                    ' and shown again with a new count while the reading is high.
+                    If WarningCount <= 0 Then LabelHighTemperature.Visible = False
                     If WarningTemp <= sned Then
                         WarningTempFlag = True
                         LabelHighTemp.Visible = True

@@ -63,11 +63,21 @@ Public Class GraphTests
     End Sub
 
     <Test>
-    Public Sub HighTemp_ShowsAtTheWarningTemp_AndGoesBelowIt()
+    Public Sub HighTemp_AndTheBanner_ShowAtTheWarningTemp_AndHighTempGoesBelowIt()
         Dim HighTempLabel As New Rectangle(1095, 140, 45, 30)
-        Using Run As New ProgramRun(80000)
+        Using Run As New ProgramRun(52000)
             Run.Start("/DebugOut2")
-            Run.WaitForLines(ProgramRun.TempDataLog, " 80.0", 2)
+            Run.WaitForLines(ProgramRun.TempDataLog, " 52.0", 1)
+            Run.SetTemperature(80000)
+            Run.WaitForLines(ProgramRun.TempDataLog, " 80.0", 3)
+            ' The "High temperature" banner across the graph stays over the samples after the first
+            ' at 80. The camera hides it, so it is read off the screen, between the graph's lines.
+            Dim Banner As String = Path.Combine(Run.Home, "banner.png")
+            Using Screen As New Bitmap(600, 20), Copier As Graphics = Graphics.FromImage(Screen)
+                Copier.CopyFromScreen(600, 380, 0, 0, Screen.Size)
+                Screen.Save(Banner)
+            End Using
+            Assert.That(Shows(Banner, New Rectangle(0, 0, 600, 20), Color.Red), [Is].True, "No banner at the third 80")
             Assert.That(Shows(CameraImage(Run), HighTempLabel, Color.Red), [Is].True, "No High Temp. at 80")
             Run.SetTemperature(79000)
             Run.WaitForLines(ProgramRun.TempDataLog, " 79.0", 2)
