@@ -331,11 +331,12 @@ Partial Public Class FormMain
                     End
                 End If
                 ' The fallback is written to My.Settings and saved before being read back, so
-                ' WarningTemp and the stored setting agree from here on.
+                ' WarningTemp, WarningTempMax and the stored setting agree from here on.
                 My.Settings.Item("WarningTemp") = "80"
                 My.Settings.Save()
                 RadioButtonTemp80.Checked = True
                 WarningTemp = Val(My.Settings.Item("WarningTemp"))
+                WarningTempMax = WarningTemp
         End Select
 
         '    「床の影を消す」のチェックボックスの状態を設定する。

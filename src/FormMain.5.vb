@@ -178,7 +178,8 @@ Partial Public Class FormMain
 
                 ' With several thermal zones, every zone runs the whole body and writes the same
                 ' slot. The last zone returned is the one kept.
-                For Each obj As Management.ManagementObject In objOSInfo.Get
+                Dim ThermalZones As System.Management.ManagementObjectCollection = objOSInfo.Get
+                For Each obj As Management.ManagementObject In ThermalZones
                     Dim sned As Double
                     sned = CDbl(obj("CurrentTemperature"))
                     ' WMI reports tenths of a kelvin. For example, 3132 becomes (3132 - 2732) / 10
@@ -296,11 +297,14 @@ Partial Public Class FormMain
                         Else
                             TempIconFileName = "TempValue_" & Trim(Str(IconTemp)) & ".ico"
                         End If
+                        ' The icon that is replaced is disposed, so no icon handles pile up.
+                        Dim ReplacedIcon As Icon = NotifyIcon1.Icon
                         If System.IO.File.Exists(TempIconPathName & "\" & TempIconFileName) = True Then
                             NotifyIcon1.Icon = New System.Drawing.Icon(TempIconPathName & "\" & TempIconFileName)
                         Else
                             NotifyIcon1.Icon = New System.Drawing.Icon(TempIconPathName & "\" & ProgramTitle & ".ico")
                         End If
+                        ReplacedIcon.Dispose()
                     End If
                     ' The stored value includes the forced and replayed overrides, so it can
                     ' differ from IconTemp.
@@ -332,6 +336,9 @@ Partial Public Class FormMain
                     End If
                     KyuTemp = sned
                 Next
+                ' The query's objects are released here, not left to the finalizer.
+                ThermalZones.Dispose()
+                objOSInfo.Dispose()
 
             Catch vbError As System.Management.ManagementException
                 NotifyIcon1.Visible = False
@@ -626,8 +633,10 @@ Partial Public Class FormMain
         LogDebugNumberOut(ThisMethodName, 1, "Line = 1758 , " & FuncCurrentLineNumberGet(1758) & "  End   Graph Drawing", False)
         LogDebugNumberOut(ThisMethodName, 1, FuncCharacterRepeat(ThisMethodName, "*", PartitionWidth(1)), False)
 
-        ' The bitmap itself stays alive because the PictureBox goes on displaying it.
+        ' The bitmap itself stays alive because the PictureBox goes on displaying it. The one it
+        ' replaces is disposed.
         g.Dispose() 'A graphics object that references the image resource is created and released.
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = ImgBase
 #End Region
 

@@ -500,7 +500,9 @@ Partial Public Class FormMain
             CaptureGraph.CopyFromScreen(New Point(BmpX, BmpY), New Point(0, 0), CaptureImage.Size)
             ' The image passes through the clipboard and is left there after the save.
             Clipboard.SetImage(CaptureImage)
-            Clipboard.GetImage.Save(ImagePathName & "\" & ImageFileName, System.Drawing.Imaging.ImageFormat.Png)
+            Using ClipboardImage = Clipboard.GetImage
+                ClipboardImage.Save(ImagePathName & "\" & ImageFileName, System.Drawing.Imaging.ImageFormat.Png)
+            End Using
 
             ImageSaveCount += 1
             LabelImageSaveCount.Text = "ImageSaveCount = " & ImageSaveCount.ToString
@@ -509,7 +511,7 @@ Partial Public Class FormMain
             DialogMessage = "" & vbCrLf & DialogTitle & vbCrLf & "Module name : " & ThisModuleName & vbCrLf & "Source code : Line = 2580 , " & FunctionCurrentLineNumberGet.FuncCurrentLineNumberGet(2580) & vbCrLf & vbCrLf & "クリップボードの処理でエラーが発生しました。" & vbCrLf & vbCrLf & "    " & ex.Message
             LogErrorOut(ThisModuleName, DialogMessage)
             DialogMessage = "" & vbCrLf & DialogTitle & vbCrLf & "Module name : " & ThisModuleName & vbCrLf & "Source code : Line = 2589 , " & FunctionCurrentLineNumberGet.FuncCurrentLineNumberGet(2589) & vbCrLf & vbCrLf & "クリップボードの処理でエラーが発生しました。" & vbCrLf & vbCrLf & "    アプリの再起動を試してみますか？"
-            DialogAnswer = MsgBox(DialogMessage, vbYesNo + vbCritical + vbQuestion, DialogTitle)
+            DialogAnswer = MsgBox(DialogMessage, vbYesNo + vbCritical, DialogTitle)
             ' Yes restarts the application after a short pause. No ends the process.
             If DialogAnswer = vbYes Then
                 ReStartFlag = True
@@ -519,6 +521,8 @@ Partial Public Class FormMain
                 End
             End If
         End Try
+        CaptureGraph.Dispose()
+        CaptureImage.Dispose()
 
         ' Topmost stays on only for the capture. Afterwards the user's checkbox setting applies
         ' again.

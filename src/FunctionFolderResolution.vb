@@ -25,7 +25,7 @@ Module FunctionFolderResolution
            & vbCrLf _
            & "無視して継続します。"
 
-           DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, DialogTitle)
+           DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.YesNo + MsgBoxStyle.Critical, DialogTitle)
 
            If DialogAnswer = vbYes Then
 
@@ -56,8 +56,8 @@ Module FunctionFolderResolution
        Dim TabPartition As Integer = 0
 
        ' A UNC path keeps "\\server" as its first line. Searching from 3 skips the leading pair
-       ' of backslashes.
-       If Left(ReturnFolderName, 2) = "\\" Then
+       ' of backslashes. A bare "\\server" is one line, as below.
+       If Left(ReturnFolderName, 2) = "\\" And InStr(3, ReturnFolderName, "\") <> 0 Then
            FuncFolderResolution = HeadTitle & Left(ReturnFolderName, InStr(3, ReturnFolderName, "\") - 1) & vbCrLf
            ReturnFolderName = Right(ReturnFolderName, Len(ReturnFolderName) - InStr(3, ReturnFolderName, "\") + 1)
        ElseIf InStr(4, ReturnFolderName, "\") = 0 Then

@@ -1,9 +1,13 @@
 Module ModuleLogDebugNumberHeader
     ''' <summary>
     ''' The fixed en-US culture keeps the weekday abbreviation in English whatever the system
-    ''' locale. It is evaluated once, when the module is first used, not for each line.
+    ''' locale. It is evaluated for each line, so a line written after midnight has its own day.
     ''' </summary>
-    Dim DayOfWeek As String = Now.ToString("ddd", Globalization.CultureInfo.CreateSpecificCulture("en-US"))
+    Private ReadOnly Property DayOfWeek As String
+        Get
+            Return Now.ToString("ddd", Globalization.CultureInfo.CreateSpecificCulture("en-US"))
+        End Get
+    End Property
 
     Public Sub LogDebugNumberHeader(ByVal CallModule As String, ByVal DebugNumber As Integer, ByVal VersionCheck As String)
 

@@ -67,13 +67,15 @@ Module ModuleStartParameterAcquisition
             End If
             If ParameterCount = 0 Then
                     ' Example: "C:\Tools\App.exe" gives folder "C:\Tools", file name "App.exe" and
-                    ' base name "App". Without a "\" or a ".", Left gets a length of -1 and raises
-                    ' an error.
+                    ' base name "App". A bare name, as typed in the program's own folder, is read
+                    ' as ".\" and that name, and a name without a "." gets ".exe".
                     ExecutePathFileName = OneCommandLineArgument
+                    If InStrRev(ExecutePathFileName, "\") = 0 Then ExecutePathFileName = ".\" & ExecutePathFileName
                     ' 実行 フォルダー
                     ExecutePathName = Left(ExecutePathFileName, InStrRev(ExecutePathFileName, "\") - 1)
                     ' 実行 ファイル名
                     ExecuteFileName = Right(ExecutePathFileName, Len(ExecutePathFileName) - InStrRev(ExecutePathFileName, "\"))
+                    If InStrRev(ExecuteFileName, ".") = 0 Then ExecuteFileName &= ".exe"
                     ' 実行 拡張子を除く ファイル名
                     ExecuteBaseName = Left(ExecuteFileName, InStrRev(ExecuteFileName, ".") - 1)
 
@@ -289,7 +291,7 @@ Module ModuleStartParameterAcquisition
             If CommandLineArgumentDebugOut <> "" Then
                 DialogMessage = "次の 起動パラメータ は未定義のため何も出力されません。" & vbCrLf & "    " & Trim(CommandLineArgumentDebugOut) & vbCrLf & "ModuleLogDebugNumberOut で次の定義が必要です。" & vbCrLf & "    DebugTitle(n)" & " " & vbCrLf & "    FileNameComment(n)" & vbCrLf & vbCrLf & "無視して継続します。"
                 ' OK continues startup; Cancel ends the program.
-                DialogAnswer = MsgBox(DialogMessage, vbCritical + vbQuestion + vbOKCancel, DialogTitle)
+                DialogAnswer = MsgBox(DialogMessage, vbCritical + vbOKCancel, DialogTitle)
                 If DialogAnswer = vbCancel Then
                     End
                 End If

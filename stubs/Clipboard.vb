@@ -1,8 +1,9 @@
-' Stand-in for the Windows clipboard, built into the program only off Windows: the two members
+' Stand-in for the Windows clipboard, built into the program only off Windows: the members
 ' that ImageSave calls. Mono's X11 clipboard gives no image back after SetImage, so the image is
 ' held here. It saves through a managed FileStream, because Image.Save with a path goes to
 ' libgdiplus, which MONO_IOMAP does not reach.
 Friend Class Clipboard
+    Implements IDisposable
 
     Private Shared HeldImage As Image
 
@@ -18,6 +19,10 @@ Friend Class Clipboard
         Using ImageStream As New IO.FileStream(path, IO.FileMode.Create)
             HeldImage.Save(ImageStream, format)
         End Using
+    End Sub
+
+    ''' <summary>Holds nothing of its own: the image is the program's, which disposes it.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
 
 End Class

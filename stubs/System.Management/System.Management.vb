@@ -1,4 +1,4 @@
-' Stand-in for WMI's System.Management, which Mono does not implement: the three members the
+' Stand-in for WMI's System.Management, which Mono does not implement: the members the
 ' program calls. It answers the program's thermal-zone query from the kernel's thermal zones,
 ' each thermal_zone*/temp under /sys/class/thermal, or under the folder that THERMAL_ROOT names.
 Imports System.IO
@@ -6,6 +6,7 @@ Imports System.IO
 Namespace System.Management
 
     Public Class ManagementObjectSearcher
+        Implements IDisposable
 
         Public Sub New(scope As String, query As String)
         End Sub
@@ -14,11 +15,11 @@ Namespace System.Management
         ''' One ManagementObject a zone, in the zones' order. No zone throws the message that WMI
         ''' gives for a query that the computer does not support.
         ''' </summary>
-        Public Function [Get]() As List(Of ManagementObject)
+        Public Function [Get]() As ManagementObjectCollection
             Dim ThermalRoot As String = Environment.GetEnvironmentVariable("THERMAL_ROOT")
             If String.IsNullOrEmpty(ThermalRoot) Then ThermalRoot = "/sys/class/thermal"
 
-            Dim Zones As New List(Of ManagementObject)
+            Dim Zones As New ManagementObjectCollection
             If Directory.Exists(ThermalRoot) Then
                 Dim ZoneFolders As String() = Directory.GetDirectories(ThermalRoot, "thermal_zone*")
                 Array.Sort(ZoneFolders)
@@ -33,6 +34,22 @@ Namespace System.Management
             If Zones.Count = 0 Then Throw New ManagementException("サポートされていません")
             Return Zones
         End Function
+
+        ''' <summary>Holds nothing to release: each Get reads the files anew.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
+    End Class
+
+    ''' <summary>
+    ''' The zones that one Get found. Like the searcher, it holds nothing to release.
+    ''' </summary>
+    Public Class ManagementObjectCollection
+        Inherits List(Of ManagementObject)
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
     End Class
 
