@@ -157,11 +157,13 @@ Friend Class ProgramRun
 
     ''' <summary>
     ''' Clicks at a point of FormMain, which opens at 300,300 with the default settings. Points
-    ''' are those of the layout that run.sh's fonts give.
+    ''' are those of the layout that run.sh's fonts give. Shift+Ctrl+Alt are held a second after
+    ''' the click, as a hand holds them: released while the window that the click opens still
+    ''' loads, Mono at times leaves that window on screen, dead, when it closes.
     ''' </summary>
     Friend Sub Click(X As Integer, Y As Integer, Optional ShiftCtrlAlt As Boolean = False, Optional Clicks As Integer = 1)
         Dim Keys As String = If(ShiftCtrlAlt, "keydown shift keydown ctrl keydown alt ", "")
-        Dim KeysUp As String = If(ShiftCtrlAlt, " keyup alt keyup ctrl keyup shift", "")
+        Dim KeysUp As String = If(ShiftCtrlAlt, " sleep 1 keyup alt keyup ctrl keyup shift", "")
         Xdotool("mousemove " & (300 + X) & " " & (300 + Y) & " " & Keys & "click --repeat " & Clicks & " --delay 100 1" & KeysUp)
     End Sub
 
