@@ -9,7 +9,7 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub Timer1Sec_Tick(sender As Object, e As EventArgs) Handles Timer1Sec.Tick
         Dim ThisMethodName As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod.Name
-        Dim PC As Integer
+        Dim DebugOutIndex As Integer
         Timer1Sec.Enabled = False 'Prevents the timer from being activated concurrently
         IntervalCount += 1
         ' This counts down per tick, not per sample.
@@ -46,14 +46,14 @@ Partial Public Class FormMain
             If LogOutFlag = True Then Me.Text += "    LogOut=" & LogOutFlag
             If LogDebugOutFlag = True Then Me.Text += "    LogDebugOut=" & LogDebugOutFlag
             DebugOutValue = ""
-            For PC = 0 To 9
-                If DebugOutFlag(PC) = True Then
+            For DebugOutIndex = 0 To 9
+                If DebugOutFlag(DebugOutIndex) = True Then
                     If DebugOutValue = "" Then
-                        DebugOutValue = "DebugOut_" & PC.ToString
-                        DebugOutNumber = "DebugOut=" & PC.ToString
+                        DebugOutValue = "DebugOut_" & DebugOutIndex.ToString
+                        DebugOutNumber = "DebugOut=" & DebugOutIndex.ToString
                     Else
-                        DebugOutValue = DebugOutValue & " , " & PC.ToString
-                        DebugOutNumber = DebugOutNumber & " , " & PC.ToString
+                        DebugOutValue = DebugOutValue & " , " & DebugOutIndex.ToString
+                        DebugOutNumber = DebugOutNumber & " , " & DebugOutIndex.ToString
                     End If
                 End If
             Next
@@ -180,15 +180,15 @@ Partial Public Class FormMain
                 ' slot. The last zone returned is the one kept.
                 Dim ThermalZones As System.Management.ManagementObjectCollection = objOSInfo.Get
                 For Each obj As Management.ManagementObject In ThermalZones
-                    Dim sned As Double
-                    sned = CDbl(obj("CurrentTemperature"))
+                    Dim TempValue As Double
+                    TempValue = CDbl(obj("CurrentTemperature"))
                     ' WMI reports tenths of a kelvin. For example, 3132 becomes (3132 - 2732) / 10
                     ' = 40.0 ℃.
-                    sned = (sned - 2732) / 10
+                    TempValue = (TempValue - 2732) / 10
                     If TempBarGrapheFlag = True Then
-                        TempBarGraphe(ThisMethodName, sned, ArrayIndex)
+                        TempBarGraphe(ThisMethodName, TempValue, ArrayIndex)
                     Else
-                        LogDebugNumberOut(ThisMethodName, 2, Microsoft.VisualBasic.Right(Space(5) & Format(sned, "##0.0"), 5), False)
+                        LogDebugNumberOut(ThisMethodName, 2, Microsoft.VisualBasic.Right(Space(5) & Format(TempValue, "##0.0"), 5), False)
                     End If
 
                     'Test code to confirm the operation of icon change color------------------------------------------
@@ -198,49 +198,49 @@ Partial Public Class FormMain
                         Else
                             IconTestCount += 1
                         End If
-                        sned = IconTestCount
+                        TempValue = IconTestCount
                     End If
                     'Test code to confirm the operation of icon change color------------------------------------------
 
-                    Select Case sned
+                    Select Case TempValue
                         Case Is <= 39
-                            sned = 40
+                            TempValue = 40
                         Case Is >= 101
-                            sned = 100
+                            TempValue = 100
                     End Select
                     ' The icon value is taken before the forced and replayed values below, so the
                     ' tray icon shows the measured reading.
-                    IconTemp = sned
+                    IconTemp = TempValue
 
                     ' Only the first set flag is used, and it is cleared at once. So each flag
                     ' forces a single sample, and any other set flags wait for later samples.
                     Select Case True
                         Case TempUpper40Flag
-                            sned = 40
+                            TempValue = 40
                             TempUpper40Flag = False
                         Case TempUpper50Flag
-                            sned = 50
+                            TempValue = 50
                             TempUpper50Flag = False
                         Case TempUpper60Flag
-                            sned = 60
+                            TempValue = 60
                             TempUpper60Flag = False
                         Case TempUpper70Flag
-                            sned = 70
+                            TempValue = 70
                             TempUpper70Flag = False
                         Case TempUpper80Flag
-                            sned = 80
+                            TempValue = 80
                             TempUpper80Flag = False
                         Case TempUpper85Flag
-                            sned = 85
+                            TempValue = 85
                             TempUpper85Flag = False
                         Case TempUpper90Flag
-                            sned = 90
+                            TempValue = 90
                             TempUpper90Flag = False
                         Case TempUpper95Flag
-                            sned = 95
+                            TempValue = 95
                             TempUpper95Flag = False
                         Case TempUpper100Flag
-                            sned = 100
+                            TempValue = 100
                             TempUpper100Flag = False
                     End Select
 
@@ -251,7 +251,7 @@ Partial Public Class FormMain
                         If DebugTempArrayCount < DebugTempArrayMax Then
                             DebugTempArrayCount += 1
                             If DebugTempDataArray(DebugTempArrayCount) > 0 Then
-                                sned = DebugTempDataArray(DebugTempArrayCount)
+                                TempValue = DebugTempDataArray(DebugTempArrayCount)
                             End If
                             LabelDebugTempCount.Text = "DebugTempCount    = " & DebugTempArrayCount.ToString & " / " & DebugTempArrayMax.ToString & " / " & (DebugTempArrayMax - DebugTempArrayCount).ToString
                         End If
@@ -261,7 +261,7 @@ Partial Public Class FormMain
                     ' at the top of this method. Once they have run out, it is hidden at a sample,
                     ' and shown again with a new count while the reading is high.
                     If WarningCount <= 0 Then LabelHighTemperature.Visible = False
-                    If WarningTemp <= sned Then
+                    If WarningTemp <= TempValue Then
                         WarningTempFlag = True
                         LabelHighTemp.Visible = True
                         If Me.Width = WidthNormal Then
@@ -308,7 +308,7 @@ Partial Public Class FormMain
                     End If
                     ' The stored value includes the forced and replayed overrides, so it can
                     ' differ from IconTemp.
-                    CpuTempArray(ArrayIndex) = sned
+                    CpuTempArray(ArrayIndex) = TempValue
                     TimeArray(ArrayIndex) = Format(TimeOfDay, "HH:mm:ss")
                     ' The hour's leading zero becomes a space. For example, "09:05:00" is shown as
                     ' " 9:05:00".
@@ -320,7 +320,7 @@ Partial Public Class FormMain
                     ' KyuTemp holds the previous sample. RenzokuCount counts identical readings in
                     ' a row, and DataCount2 remembers the latest index of that run for the black
                     ' marker dot.
-                    If KyuTemp = sned Then
+                    If KyuTemp = TempValue Then
                         RenzokuCount += 1
                         DataCount2 = ArrayIndex
                     Else
@@ -330,11 +330,11 @@ Partial Public Class FormMain
 
                     ' TempOverFlag is latched here. It is cleared only after a save tick, near the
                     ' end of this method.
-                    If AutoSaveFlag = True And OverOnlyFlag = True And WarningTemp <= sned Then
+                    If AutoSaveFlag = True And OverOnlyFlag = True And WarningTemp <= TempValue Then
                         TempOverFlag = True
                         LabelTempOverFlag.Text = "TempOverFlag = " & TempOverFlag
                     End If
-                    KyuTemp = sned
+                    KyuTemp = TempValue
                 Next
                 ' The query's objects are released here, not left to the finalizer.
                 ThermalZones.Dispose()

@@ -126,7 +126,7 @@ Public Class FormSetting
         ButtonSave.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
         ButtonSave.Enabled = False
         ' After a save, the End button becomes ReStart so the saved values take effect.
-        ' ButtonEnd_Click checks this exact text.
+        ' ButtonReStart_Click checks this exact text.
         ButtonReStart.Text = "ReStart"
         ButtonReStart.ForeColor = Color.Black
         ButtonReStart.BackColor = Color.Yellow
@@ -151,7 +151,7 @@ Public Class FormSetting
         FormMain.FormMainLoad(CallerModule)
 
     End Sub
-    Private Sub ButtonEnd_Click(sender As Object, e As EventArgs) Handles ButtonReStart.Click
+    Private Sub ButtonReStart_Click(sender As Object, e As EventArgs) Handles ButtonReStart.Click
 
         Dim CallerModule As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name         '   (ex) FormMain.ButtonFSW1_Click
 
@@ -172,7 +172,7 @@ Public Class FormSetting
         End If
 
     End Sub
-    Private Sub FormMain_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd                                               '   Me、このコントロールを含むフォーム な ResizeEnd イベント
+    Private Sub FormSetting_ResizeEnd(sender As Object, e As EventArgs) Handles MyBase.ResizeEnd                                               '   Me、このコントロールを含むフォーム な ResizeEnd イベント
         Dim CallerModule As String = ThisFormName & "." & System.Reflection.MethodBase.GetCurrentMethod().Name       '   (ex) FormMain.ButtonFSW1_Click
 
         ' Only the bounds of the normal window are saved, because maximized or minimized bounds
@@ -760,7 +760,7 @@ Public Class FormSetting
         ButtonInport.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
         ButtonReturn.BackColor = Color.FromKnownColor(System.Drawing.KnownColor.Control)
         ' The text "ReStart" makes the End button restart the application so the imported values
-        ' are loaded fresh. ButtonEnd_Click compares against this exact string.
+        ' are loaded fresh. ButtonReStart_Click compares against this exact string.
         ButtonReStart.Text = "ReStart"
         ButtonReStart.BackColor = Color.Yellow
         Me.Refresh()

@@ -98,7 +98,7 @@ Module ModuleLogDebugNumberHeader
 
             ' Pads the caller name to 1–4 spaces. For example, "LogDebugNumberHeader" has 20
             ' characters, so it gets 4 spaces, while a 21-character name gets 3.
-            Dim TrueLength As Integer = 4 - (Len(CallModule) Mod 4)
+            Dim BlankLength As Integer = 4 - (Len(CallModule) Mod 4)
 
             ' An empty string writes a bare line break. A string made of one repeated character,
             ' such as the asterisk rule, is written unstamped. Anything else gets the date,
@@ -113,7 +113,7 @@ Module ModuleLogDebugNumberHeader
 
             Else
 
-                sw.Write(Format(Now(), "yyyy/MM/dd") & "  " & DayOfWeek & "  " & DateTime.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(TrueLength) & "  " & DebugOutData & vbCrLf)
+                sw.Write(Format(Now(), "yyyy/MM/dd") & "  " & DayOfWeek & "  " & DateTime.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(BlankLength) & "  " & DebugOutData & vbCrLf)
 
             End If
 

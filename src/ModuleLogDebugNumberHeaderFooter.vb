@@ -131,7 +131,7 @@ Module ModuleLogDebugNumberHeaderFooter
                ' Pads the caller name to the next multiple of 4, using a full 4 when it is
                ' already a multiple. "LogDebugNumberHeader 2/6" has 24 characters and gets 4
                ' spaces.
-               Dim FileNameSpaceCount As Integer = 4 - (Len(CallModule) Mod 4)
+               Dim BlankLength As Integer = 4 - (Len(CallModule) Mod 4)
 
                If DebugOutData = "" Then
                    DebugOutStreamWriter.Write(vbCrLf)
@@ -140,7 +140,7 @@ Module ModuleLogDebugNumberHeaderFooter
                ElseIf DebugOutData = FuncCharacterRepeat(ThisModule, Left(DebugOutData, 1), Len(DebugOutData)) Then
                    DebugOutStreamWriter.Write(DebugOutData & vbCrLf)
                Else
-                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(FileNameSpaceCount) & "  " & DebugOutData & vbCrLf)
+                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(BlankLength) & "  " & DebugOutData & vbCrLf)
                End If
 
                DebugOutStreamWriter.Close()

@@ -138,8 +138,7 @@ Module ModuleLogDebugNumberOut
        End If
 
        Dim FileNameDebugNumber As String = ""
-       Dim FileNameCommentChangeFlag As String = ""
-       Dim FileNameSpaceCount As Integer = 4 - (Len(CallModule) Mod 4)
+       Dim BlankLength As Integer = 4 - (Len(CallModule) Mod 4)
 
 
        If DebugOutFlag(DebugNumber) = True Then
@@ -163,8 +162,6 @@ Module ModuleLogDebugNumberOut
                ' StrConv with vbWide makes the channel digit full-width, as in "■２ ".
                FileNameDebugNumber = "■" & StrConv(DebugNumber.ToString, vbWide) & " "
 
-               FileNameCommentChangeFlag = FileNameComment(DebugNumber)
-
                'Setting_変則
                If DebugNumber = 2 And TempBarGrapheFlag = True Then
                    ' This changes the channel's extension for good, so later names for channel 2
@@ -173,7 +170,7 @@ Module ModuleLogDebugNumberOut
                    ' Times use underscores because colons are not allowed in Windows file names.
                    DebugOutFileName(DebugNumber) = ProgramTitle & " TempBarGraphe " & Format(Now, "yyyy_MM_dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH_mm_ss") & FileExtension(DebugNumber)
                Else
-                   DebugOutFileName(DebugNumber) = FileNameDebugNumber & ProgramTitle & " " & Format(Now, "yyyy_MM_dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH_mm_ss") & " DebugOut_" & DebugNumber.ToString & FileNameCommentChangeFlag & FileExtension(DebugNumber)
+                   DebugOutFileName(DebugNumber) = FileNameDebugNumber & ProgramTitle & " " & Format(Now, "yyyy_MM_dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH_mm_ss") & " DebugOut_" & DebugNumber.ToString & FileNameComment(DebugNumber) & FileExtension(DebugNumber)
                End If
 
 
@@ -213,16 +210,16 @@ Module ModuleLogDebugNumberOut
                ' A caller repeated on consecutive lines is replaced by spaces of the same length,
                ' so the columns stay aligned.
                If CallModule = LastCallModule(DebugNumber) Then
-                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & Space(Len(CallModule)) & Space(FileNameSpaceCount) & "  " & DebugOutData & vbCrLf)
+                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & Space(Len(CallModule)) & Space(BlankLength) & "  " & DebugOutData & vbCrLf)
                Else
-                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(FileNameSpaceCount) & "  " & DebugOutData & vbCrLf)
+                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(BlankLength) & "  " & DebugOutData & vbCrLf)
                End If
                LastCallModule(DebugNumber) = CallModule
            Else
                If RawDataFlag = True Then
                    DebugOutStreamWriter.Write(DebugOutData & vbCrLf)
                Else
-                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(FileNameSpaceCount) & "  " & DebugOutData & vbCrLf)
+                   DebugOutStreamWriter.Write(Format(Now, "yyyy/MM/dd") & "  " & FuncDayOfWeek(ThisModule, Now) & "  " & Date.Now.ToString("HH:mm:ss.fff") & "  " & CallModule & Space(BlankLength) & "  " & DebugOutData & vbCrLf)
 
                End If
            End If
