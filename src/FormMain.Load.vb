@@ -600,9 +600,7 @@ Partial Public Class FormMain
                     CursorFlag = File.Exists(CursorPathName & "\" & CursorFileName)
 
                     If CursorFlag Then
-                        Dim cursorPath As String = CursorPathName & "\" & CursorFileName
-                        Dim cursor2 As Cursor = New Cursor(cursorPath)
-                        Me.Cursor = cursor2
+                        Me.Cursor = New Cursor(CursorPathName & "\" & CursorFileName)
                     End If
                 End If
 
@@ -661,7 +659,7 @@ Partial Public Class FormMain
         LogDebugNumberOut(ModuleName, 0, "Line = 910 ,  " & FuncCurrentLineNumberGet(910) &
                                          "    End.", False)
         LogDebugNumberOut(ModuleName, 0, EndOfLogData & FuncCharacterRepeat(ModuleName, "*",
-                      PartitionWidth(0) - 31), False)
+                      PartitionWidth(0) - Len(EndOfLogData)), False)
 
 
     End Sub

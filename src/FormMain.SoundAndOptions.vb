@@ -72,13 +72,13 @@ Partial Public Class FormMain
                         Console.Beep(CInt(My.Settings("Signal1Hz")), CInt(My.Settings("Signal1Time")))
                         ' Pads each tone to at least 300 ms. For example, Signal1Time = 120 gives
                         ' a 180 ms wait, and 300 or more gives no wait.
-                        Dim SignalWait As Integer = 300 - CDbl(My.Settings("Signal1Time").ToString)
+                        Dim SignalWait As Integer = 300 - CInt(My.Settings("Signal1Time"))
                         If 0 < SignalWait Then
                             Thread.Sleep(SignalWait)
                         End If
                     Case "Signal2"
                         Console.Beep(CInt(My.Settings("Signal2Hz")), CInt(My.Settings("Signal2Time")))
-                        Dim SignalWait As Integer = 300 - CDbl(My.Settings("Signal2Time").ToString)
+                        Dim SignalWait As Integer = 300 - CInt(My.Settings("Signal2Time"))
                         If 0 < SignalWait Then
                             Thread.Sleep(SignalWait)
                         End If

@@ -75,7 +75,6 @@ Partial Public Class FormMain
 
         LogDebugNumberOut(CurrentMethod, 1, "Line = 2066 , " & FunctionCurrentLineNumberGet.FuncCurrentLineNumberGet(2066), False)
 
-        Dim fWidth As Integer
         Dim fLeftLimit As Integer
         Dim fRightLimit As Integer
         Dim fTopLimit As Integer
@@ -444,7 +443,7 @@ Partial Public Class FormMain
 
         Dim ShadowDotValue As Integer = -1
         If My.Settings.Item("ShadowRemove") Then
-            ShadowDotValue = My.Settings.Item("ShadowDot").ToString
+            ShadowDotValue = My.Settings.Item("ShadowDot")
         Else
             ShadowDotValue = 0
         End If

@@ -688,7 +688,7 @@ Public Class FormSetting
                                             & "はい            見ながら続ける" & vbCrLf _
                                             & "いいえ         見ないで続ける" & vbCrLf _
                                             & "キャンセル    終了")
-                            DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Question Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.OkCancel, DialogTitle)
+                            DialogAnswer = MsgBox(DialogMessage, MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel, DialogTitle)
                         Catch ex As Exception                                           '   試してコードの中でシステムエラーが発生した場合、
                             DialogMessage = "  Record count = " & InportCount.ToString & vbCrLf _
                                         & "     Read data = " & "'" & SettingReadData & "'" & vbCrLf _

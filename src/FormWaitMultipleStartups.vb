@@ -26,7 +26,6 @@ Public Class FormWaitMultipleStartups
         ' DoEvents lets the label and button repaint between sleeps.
         For i = WaitTime To 0 Step sleep * -1
             Threading.Thread.Sleep(sleep)
-            Trim(Str(i / 1000))
             LabelRemainingTime.Text = Format(i / 1000, "#0.0") + " Sec"
             ' Multiples of 400 alternate with the other values, flashing the button on each pass.
             If i Mod 400 = 0 Then

@@ -65,9 +65,8 @@ Module ModuleLogDebugNumberHeaderFooter
 
        If DebugOutFlag(DebugNumber) = True And DebugOutFileName(DebugNumber) <> "" Then
 
-           ' The padding assumes a 31-character end marker. With PartitionWidth 152 it adds 121
-           ' stars.
-           Call LogDebugNumberOut(ThisModule, DebugNumber, EndOfLogData & FuncCharacterRepeat(ThisModule, "*", PartitionWidth(DebugNumber) - 31), False)
+           ' The end marker is padded with "*" to exactly PartitionWidth characters.
+           Call LogDebugNumberOut(ThisModule, DebugNumber, EndOfLogData & FuncCharacterRepeat(ThisModule, "*", PartitionWidth(DebugNumber) - Len(EndOfLogData)), False)
 
        End If
 

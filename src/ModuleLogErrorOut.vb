@@ -23,7 +23,6 @@ Module ModuleLogErrorOut
 
         '初回のみ、ログファイル名をセット
         If LogErrorOutFileName = "" Then
-            LogErrorOutPathName = LogErrorOutPathName
             ' The name is fixed on the first call, so all errors in one run go to one file.
             ' PresentMethod here is always "LogErrorOut".
             LogErrorOutFileName = DialogTitlePrefix & ProgramTitle & " " & PresentMethod & " " & ComputerName & " " & UserName & " " & Format(DateAndTime.Now, "yyyy_MM_dd") & " " & DayOfWeek & " " & Format(DateAndTime.Now, "HH_mm_ss") & ".txt"

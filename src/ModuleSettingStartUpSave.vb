@@ -20,17 +20,16 @@ Module ModuleSettingStartUpSave
 
         ' Splits at the first comma. "A,B,C" gives the name "A" and the value "B,C". ",5" gives an
         ' empty name.
-        SettingName = CType(Left(SettingCommand, InStr(SettingCommand, ",") - 1), String)
-        SettingValue = CType(Right(SettingCommand, Len(SettingCommand) - InStr(SettingCommand, ",")), String)
+        SettingName = Left(SettingCommand, InStr(SettingCommand, ",") - 1)
+        SettingValue = Right(SettingCommand, Len(SettingCommand) - InStr(SettingCommand, ","))
         '↑ , (カンマ) の前後に分ける
 
         Try
             DialogMessage = "次の 設定名・設定値 を保存します。" & vbCrLf & vbCrLf &
                             "    設定名  " & SettingName & vbCrLf &
                             "    設定値  " & SettingValue & vbCrLf
-            ' vbOKCancel (1) + vbAbortRetryIgnore (2) = 3, which is vbYesNoCancel.
             ' vbDefaultButton3 makes Cancel the default.
-            DialogAnswer = MsgBox(DialogMessage, vbOKCancel + vbAbortRetryIgnore + vbQuestion + vbDefaultButton3, DialogTitle) '    < 3 >
+            DialogAnswer = MsgBox(DialogMessage, vbYesNoCancel + vbQuestion + vbDefaultButton3, DialogTitle) '    < 3 >
 
             Select Case DialogAnswer
                 Case vbYes        ' はい が押された
@@ -41,7 +40,7 @@ Module ModuleSettingStartUpSave
                     If IsNumeric(SettingValue) Then            '数値であれば
                         My.Settings(SettingName) = Convert.ChangeType(SettingValue, My.Settings(SettingName).GetType())
                     Else                        '数値でなければ
-                        My.Settings(SettingName) = CType(SettingValue, String)
+                        My.Settings(SettingName) = SettingValue
                     End If
                     ' Without Save, the value would last only for this run.
                     My.Settings.Save()      'セーブ
